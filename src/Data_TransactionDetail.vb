@@ -1,5 +1,6 @@
 ''' <summary>
-''' Transaction of an order taken through the web API, created with each Data_TransactionFromWebAPIDetail.
+''' Transaction of an order taken through the web API, created with each
+''' Data_TransactionFromWebAPIDetail.
 ''' </summary>
 Public Class Data_TransactionDetail
 End Class

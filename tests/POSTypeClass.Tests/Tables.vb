@@ -4,14 +4,12 @@
 Friend Module Tables
     Function OneRow(ParamArray nameAndValue() As Object) As DataTable
         Dim dt As New DataTable
+        Dim values As New List(Of Object)
         For i = 0 To nameAndValue.Length - 1 Step 2
             dt.Columns.Add(CStr(nameAndValue(i)), GetType(Object))
+            values.Add(nameAndValue(i + 1))
         Next
-        Dim row = dt.NewRow()
-        For i = 0 To nameAndValue.Length - 1 Step 2
-            row(CStr(nameAndValue(i))) = nameAndValue(i + 1)
-        Next
-        dt.Rows.Add(row)
+        dt.Rows.Add(values.ToArray())
         Return dt
     End Function
 End Module
