@@ -49,14 +49,14 @@ Public Class Data_PMSProductChargeType
     End Function
 
     ''' <summary>
-    ''' Base, service charge and both taxes accumulate across repeated calls.
+    ''' Base, service charge, both taxes and the item count accumulate across repeated calls.
     ''' </summary>
     Public Sub UpdatePMSProductChargeType(ByVal baseAmount As Decimal, ByVal serviceCharge As Decimal, ByVal taxAmount As Decimal, ByVal otherTax As Decimal, itemAmount As Integer)
         Me.fBaseAmount += baseAmount
         Me.fServicecharge += serviceCharge
         Me.fTaxAmount += taxAmount
         Me.fOtherTax += otherTax
-        Me.iItemAmount = itemAmount
+        Me.iItemAmount += itemAmount
     End Sub
 
 End Class

@@ -23,7 +23,7 @@ Public Class OrderRecordTests
         Data_PMSProductChargeType.UpdatePMSProductChargeTypeInList(list, "BEV", 20D, 0D, 1D, 0D, 1)
         Assert.Equal(2, list.Count)
         Assert.Equal({150D, 15D, 10D, 2D}, {list(0).fBaseAmount, list(0).fServicecharge, list(0).fTaxAmount, list(0).fOtherTax})
-        Assert.Equal(4, list(0).iItemAmount)
+        Assert.Equal(6, list(0).iItemAmount)
         Assert.Equal("BEV", list(1).szPMSChargeTypeCode)
         Assert.Equal(20D, list(1).fBaseAmount)
     End Sub
