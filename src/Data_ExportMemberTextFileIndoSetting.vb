@@ -35,11 +35,11 @@ Public Class Data_ExportMemberTextFileIndoSetting
         Dim ExportTextExportFileItem As String() = Split(exportTextFileProperty, "|")
 
 
-        newExportMemberIndoSetting.ExportFilePath = ExportTextExportFileItem(0)
+        newExportMemberIndoSetting.ExportFilePath = ExportTextExportFileItem(POS_EXPORTFILEPATH)
         ' Later fields are optional, and any that are missing keep their defaults, so shorter
         ' strings still parse.
-        If ExportTextExportFileItem.Length > 1 Then
-            Dim ExportTextExportPayTypePrivilegeAmountItem As String() = Split(ExportTextExportFileItem(1), ",")
+        If ExportTextExportFileItem.Length > POS_PAYTYPEFORWRITEPOINTFILE Then
+            Dim ExportTextExportPayTypePrivilegeAmountItem As String() = Split(ExportTextExportFileItem(POS_PAYTYPEFORWRITEPOINTFILE), ",")
             For i = 0 To ExportTextExportPayTypePrivilegeAmountItem.Length - 1
                 ' Non-numeric entries, including the empty ones from "1,,3" or a trailing comma,
                 ' are skipped. For example, "2,x,5" gives {2,5}.
@@ -52,18 +52,18 @@ Public Class Data_ExportMemberTextFileIndoSetting
             Next
         End If
 
-        If ExportTextExportFileItem.Length > 2 Then
-            newExportMemberIndoSetting.BuyVoucher_ExportVoucherFilePath = ExportTextExportFileItem(2)
+        If ExportTextExportFileItem.Length > POS_VOUCHER_EXPORTVOUCHERFILEPATH Then
+            newExportMemberIndoSetting.BuyVoucher_ExportVoucherFilePath = ExportTextExportFileItem(POS_VOUCHER_EXPORTVOUCHERFILEPATH)
         End If
-        If ExportTextExportFileItem.Length > 3 Then
+        If ExportTextExportFileItem.Length > POS_VOUCHER_OTHERINCOMETYPEID Then
             ' Non-numeric text leaves the ID at 0.
-            If IsNumeric(ExportTextExportFileItem(3)) Then
-                newExportMemberIndoSetting.BuyVoucher_OtherIncomeTypeID = ExportTextExportFileItem(3)
+            If IsNumeric(ExportTextExportFileItem(POS_VOUCHER_OTHERINCOMETYPEID)) Then
+                newExportMemberIndoSetting.BuyVoucher_OtherIncomeTypeID = ExportTextExportFileItem(POS_VOUCHER_OTHERINCOMETYPEID)
             End If
         End If
 
-        If ExportTextExportFileItem.Length > 4 Then
-            newExportMemberIndoSetting.UseVoucher_ImportFilePath = ExportTextExportFileItem(4)
+        If ExportTextExportFileItem.Length > POS_USEVOUCHER_IMPORTFILEPATH Then
+            newExportMemberIndoSetting.UseVoucher_ImportFilePath = ExportTextExportFileItem(POS_USEVOUCHER_IMPORTFILEPATH)
         End If
 
 

@@ -66,40 +66,40 @@ Public Class DepositCashSetting
 
         'Deposit amount 
         If textItem.Length >= 1 Then
-            If IsNumeric(textItem(0)) = True Then
-                data.DepositAmount = CDec(textItem(0))
+            If IsNumeric(textItem(PROPERTY_DEPOSITAMOUNT)) = True Then
+                data.DepositAmount = CDec(textItem(PROPERTY_DEPOSITAMOUNT))
             End If
         End If
 
         'Lock After sale transaction
         If textItem.Length >= 2 Then
-            If IsNumeric(textItem(1)) = True Then
+            If IsNumeric(textItem(PROPERTY_LOCKAFTERSALETRANSACTION)) = True Then
                 ' CInt rounds a fractional entry to the nearest even number, so "2.5" becomes 2.
-                data.LockAfterSaleTransaction = CInt(textItem(1))
+                data.LockAfterSaleTransaction = CInt(textItem(PROPERTY_LOCKAFTERSALETRANSACTION))
             End If
         End If
 
         'Clean when close session 
         If textItem.Length >= 3 Then
-            If IsNumeric(textItem(2)) = True Then
-                data.ClearDepositWhenCloseSession = CInt(textItem(2))
+            If IsNumeric(textItem(PROPERTY_CLEARWHENCLOSESESSION)) = True Then
+                data.ClearDepositWhenCloseSession = CInt(textItem(PROPERTY_CLEARWHENCLOSESESSION))
             End If
         End If
 
 
         'Calculate Deposit in same session 
         If textItem.Length >= 4 Then
-            If IsNumeric(textItem(3)) = True Then
+            If IsNumeric(textItem(PROPERTY_CALCULATEDEPOSITWITHINSESSION)) = True Then
                 ' Only exactly 1 enables calculating within the current session.
-                If CInt(textItem(3)) = 1 Then
+                If CInt(textItem(PROPERTY_CALCULATEDEPOSITWITHINSESSION)) = 1 Then
                     data.CalculateOnlyInCurrentSession = True
                 End If
             End If
         End If
 
         If textItem.Length >= 5 Then
-            If IsNumeric(textItem(4)) = True Then
-                data.DisplayAtScreen = CInt(textItem(4))
+            If IsNumeric(textItem(PROPERTY_DISPLAYATSCREEN)) = True Then
+                data.DisplayAtScreen = CInt(textItem(PROPERTY_DISPLAYATSCREEN))
             End If
         End If
 

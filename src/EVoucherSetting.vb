@@ -41,12 +41,12 @@ Public Class EVoucherSetting
             tempArray = Split(eVoucherSettingText, ",")
         End If
 
-        If tempArray.Length >= 1 AndAlso IsNumeric(tempArray(0)) = True Then
-            eTemp.OnlineRetryTime = tempArray(0)
+        If tempArray.Length >= 1 AndAlso IsNumeric(tempArray(PROPERTY_ONLINERETRYTIME)) = True Then
+            eTemp.OnlineRetryTime = tempArray(PROPERTY_ONLINERETRYTIME)
         End If
 
-        If tempArray.Length >= 2 AndAlso IsNumeric(tempArray(1)) = True Then
-            Dim tempMode As Integer = CInt(tempArray(1))
+        If tempArray.Length >= 2 AndAlso IsNumeric(tempArray(PROPERTY_MANUALEVOUCHER_ONLINEMODE)) = True Then
+            Dim tempMode As Integer = CInt(tempArray(PROPERTY_MANUALEVOUCHER_ONLINEMODE))
             ' Mode 1 means Offline. 0 or any other number means Online, the opposite of the field
             ' default.
             If tempMode = 1 Then

@@ -28,18 +28,18 @@ Public Class PayTypeFormat_Data
         End If
 
         If textItem.Length >= 1 Then
-            If IsNumeric(textItem(0)) = True Then
+            If IsNumeric(textItem(PROPERTY_DISPLAYINPAYMENTNOTEREPORT)) = True Then
                 ' Only exactly 1 sets the flag. 0, other numbers and non-numeric text leave it
                 ' False.
-                If CInt(textItem(0)) = 1 Then
+                If CInt(textItem(PROPERTY_DISPLAYINPAYMENTNOTEREPORT)) = 1 Then
                     paymentFormatData.DisplayInPaymentNoteReport = True
                 End If
             End If
         End If
 
         If textItem.Length >= 2 Then
-            If IsNumeric(textItem(1)) = True Then
-                If CInt(textItem(1)) = 1 Then
+            If IsNumeric(textItem(PROPERTY_DISPLAYPAYMENTNOTE_INSESSION)) = True Then
+                If CInt(textItem(PROPERTY_DISPLAYPAYMENTNOTE_INSESSION)) = 1 Then
                     paymentFormatData.DisplayPaymentNoteInSession = True
                 End If
             End If

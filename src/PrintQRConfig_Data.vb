@@ -1,6 +1,6 @@
 Public Class PrintQRConfig_Data
-    Public QRScale As Integer = 2 'Default 2
-    Public QRVersion As Integer = 7  'Default 7
+    Public QRScale As Integer = DEFAULT_QRSCALE
+    Public QRVersion As Integer = DEFAULT_QRVERSION
 
     Public Const DEFAULT_QRSCALE As Integer = 2
     Public Const DEFAULT_QRVERSION As Integer = 7
