@@ -40,7 +40,7 @@ Public Class Data_NoProcessForProduct
     ''' 5) and a call with (7, 3, 9) give current 5, max 5.
     ''' </summary>
     Public Shared Sub UpdateNoProcessForProductInList(ByRef noProcessForProductList As List(Of Data_NoProcessForProduct), ByVal productID As Integer, ByVal currentNo As Integer, ByVal maximumNo As Integer)
-        Dim tmpNo As New Data_NoProcessForProduct
+        Dim tmpNo As Data_NoProcessForProduct
         Dim haveUpdate As Boolean = False
         For Each tmpNo In noProcessForProductList
             If tmpNo.iProductID = productID Then

@@ -39,15 +39,15 @@ Public Class Data_ExportMemberTextFileIndoSetting
         ' Later fields are optional, and any that are missing keep their defaults, so shorter
         ' strings still parse.
         If ExportTextExportFileItem.Length > POS_PAYTYPEFORWRITEPOINTFILE Then
-            Dim ExportTextExportPayTypePrivilegeAmountItem As String() = Split(ExportTextExportFileItem(POS_PAYTYPEFORWRITEPOINTFILE), ",")
-            For i = 0 To ExportTextExportPayTypePrivilegeAmountItem.Length - 1
+            Dim ExportTextExportPayTypeItem As String() = Split(ExportTextExportFileItem(POS_PAYTYPEFORWRITEPOINTFILE), ",")
+            For i = 0 To ExportTextExportPayTypeItem.Length - 1
                 ' Non-numeric entries, including the empty ones from "1,,3" or a trailing comma,
                 ' are skipped. For example, "2,x,5" gives {2,5}.
-                If IsNumeric(ExportTextExportPayTypePrivilegeAmountItem(i)) Then
+                If IsNumeric(ExportTextExportPayTypeItem(i)) Then
 
                     ' The array grows by one for each accepted ID, so the input order is kept.
                     ReDim Preserve newExportMemberIndoSetting.PayTypeForWritePointTextFile(newExportMemberIndoSetting.PayTypeForWritePointTextFile.Length)
-                    newExportMemberIndoSetting.PayTypeForWritePointTextFile(newExportMemberIndoSetting.PayTypeForWritePointTextFile.Length - 1) = ExportTextExportPayTypePrivilegeAmountItem(i)
+                    newExportMemberIndoSetting.PayTypeForWritePointTextFile(newExportMemberIndoSetting.PayTypeForWritePointTextFile.Length - 1) = ExportTextExportPayTypeItem(i)
                 End If
             Next
         End If
@@ -113,7 +113,6 @@ Public Class Data_ExportMemberTextFileIndoSetting
     ''' True.
     ''' </summary>
     Public Shared Function IsPrintBillReferenceInReceipt(ByVal printReceiptReferenceNoTextValue As String) As Boolean
-        Dim exchangeData As New Data_ExportMemberTextFileIndoSetting
         Dim isPrintFromReceiptNo As Integer
 
         IsPrintBillReferenceInReceipt = True

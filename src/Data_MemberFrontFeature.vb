@@ -34,12 +34,12 @@ Public Class Data_MemberFrontFeature
 
         If dtFeature.Columns.Contains("AddNewOrActivatedMember") = True Then
             ' Values other than 0, 1 or 2 leave the default AddNewMember.
-            Dim column1Value = dtFeature.Rows(0).Item("AddNewOrActivatedMember")
-            If column1Value = 0 Then
+            Dim addMemberValue = dtFeature.Rows(0).Item("AddNewOrActivatedMember")
+            If addMemberValue = 0 Then
                 temp.AddMemberAtFront = AddMemberType.AddNewMember
-            ElseIf column1Value = 1 Then
+            ElseIf addMemberValue = 1 Then
                 temp.AddMemberAtFront = AddMemberType.ActivateExistMember
-            ElseIf column1Value = 2 Then
+            ElseIf addMemberValue = 2 Then
                 temp.AddMemberAtFront = AddMemberType.CanNotAddMember
             End If
         End If
